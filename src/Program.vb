@@ -192,8 +192,8 @@ Public Class EDCClass
                 End If
             End If
             WRef = WRef & PartFileName
-            _WebRefUsed = WRef
         End If
+        _WebRefUsed = WRef
         Dim WebDwn As Boolean = False
         Dim WebInfo As String = ""
         Try
