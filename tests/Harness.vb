@@ -26,9 +26,10 @@ Public Module Harness
             start.UseShellExecute = False
             start.RedirectStandardError = True
             Dim child As Process = Process.Start(start)
-            Dim report As String = child.StandardError.ReadToEnd()
+            'a program that does not end when its main form closes is killed and fails
             If Not child.WaitForExit(120000) Then child.Kill()
-            Assert.True(child.ExitCode = 0, report)
+            child.WaitForExit()
+            Assert.True(child.ExitCode = 0, child.StandardError.ReadToEnd())
         Finally
             Directory.Delete(dir, True)
         End Try
@@ -71,4 +72,60 @@ Public Module Harness
         Loop
         Return False
     End Function
+
+    'when a modal dialog opens, hand it to the handler, which closes it; stop the poll to stop waiting
+    Public Function OnDialog(ByVal handle As Action(Of Form)) As Timer
+        Dim poll As New Timer With {.Interval = 50}
+        AddHandler poll.Tick, Sub()
+                                  Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                  If dialog IsNot Nothing Then
+                                      poll.Stop()
+                                      handle(dialog)
+                                  End If
+                              End Sub
+        poll.Start()
+        Return poll
+    End Function
 End Module
+
+''' <summary>
+''' The data sites for a test: serves the given pages on 127.0.0.1 at a free port, 404 for the rest.
+''' </summary>
+Public Class TestSite
+    Implements IDisposable
+    Private ReadOnly listener As New HttpListener
+    Public ReadOnly Url As String
+    Public ReadOnly Pages As New Dictionary(Of String, String)
+
+    Public Sub New()
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Url = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
+        probe.Stop()
+        listener.Prefixes.Add(Url)
+        listener.Start()
+        listener.BeginGetContext(AddressOf Answer, Nothing)
+    End Sub
+
+    Private Sub Answer(ByVal result As IAsyncResult)
+        Dim context As HttpListenerContext
+        Try
+            context = listener.EndGetContext(result)
+        Catch ex As Exception
+            Return 'closed
+        End Try
+        listener.BeginGetContext(AddressOf Answer, Nothing)
+        Dim page As String = Nothing
+        If Pages.TryGetValue(context.Request.Url.AbsolutePath.TrimStart("/"c), page) Then
+            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(page)
+            context.Response.OutputStream.Write(bytes, 0, bytes.Length)
+        Else
+            context.Response.StatusCode = 404
+        End If
+        context.Response.Close()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        listener.Close()
+    End Sub
+End Class
