@@ -156,7 +156,7 @@ Public Class Form1
                 ' are ignored on the next start.
                 XmlWr.WriteStartElement(xSource)
                 XmlWr.WriteStartElement("WebRef")
-                XmlWr.WriteString(EDC.WebRef)
+                XmlWr.WriteString(HttpUtility.UrlEncode(EDC.WebRef))
                 XmlWr.WriteEndElement()
                 XmlWr.WriteStartElement("UpdMin")
                 XmlWr.WriteString(EDC.UpdMin.ToString)
@@ -211,6 +211,7 @@ Public Class Form1
             XMLDoc.Load(xfs)
             xfs.Close()
         Catch ex As Exception
+            If xfs IsNot Nothing Then xfs.Close()
         End Try
         xSource = ""
         For xx As Integer = 0 To 2
@@ -227,8 +228,7 @@ Public Class Form1
             ' UpdMin, OnceDaily, AddFname and MinSize must convert with CInt and CBool, or this
             ' call throws.
             If xml.Count Then
-                ' WebRef is URL-decoded when read. WriteEDCConfig writes it back as it is held in
-                ' memory.
+                ' WebRef is URL-decoded when read, as WriteEDCConfig writes it URL-encoded.
                 xWebRef = HttpUtility.UrlDecode(xml(0).Item("WebRef").InnerText)
                 xUpdMin = CInt(xml(0).Item("UpdMin").InnerText)
                 xOnceDaily = CBool(xml(0).Item("OnceDaily").InnerText)

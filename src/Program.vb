@@ -202,8 +202,7 @@ Public Class EDCClass
         Catch ex As Exception
             _ErrorMsg = ex.ToString
         End Try
-        ' When the download throws, WebInfo stays empty and falls into the size branch, so the
-        ' exception text in _ErrorMsg is replaced by the size message.
+        ' When the download throws, WebInfo stays empty and _ErrorMsg keeps the exception text.
         If WebInfo.Length > _MinSize Then
             Try
                 System.IO.File.WriteAllText(ApPath & "\" & PartFileName, WebInfo)
@@ -227,7 +226,7 @@ Public Class EDCClass
             Catch ex As Exception
                 _ErrorMsg = ex.ToString
             End Try
-        Else
+        ElseIf _ErrorMsg = "" Then
             _ErrorMsg = "Download size (" & WebInfo.Length.ToString & ") below minimum size."
         End If
 
