@@ -39,7 +39,6 @@ Public Class Form1
             ' The boxes are refreshed only when the source has flagged a change and is not
             ' mid-run. The flag is cleared after the refresh, so each change is drawn once.
             If EDCInfo(xx).Change And Not EDCInfo(xx).Running Then
-                Dim xLabel As String = ""
                 Select Case xx
                     Case 0
                         If EDCInfo(xx).NotTried Then

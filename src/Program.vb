@@ -159,20 +159,13 @@ Public Class EDCClass
         Dim t As New Thread(AddressOf GetWebInfo)
         t.Start()
 
-        Dim InvokeStart As String
         Do While t.ThreadState = ThreadState.Unstarted
             Application.DoEvents()
         Loop
-        InvokeStart = t.ThreadState.ToString
 
         Do While t.ThreadState = ThreadState.Running
             Application.DoEvents()
         Loop
-        Dim ForBreakpointOnly As String
-        ForBreakpointOnly = t.ThreadState.ToString
-        Dim Intext$ = ForBreakpointOnly
-        Dim webrr As String = _WebRef
-
     End Sub
     Private Sub GetWebInfo()
         _LastAttempt = DateTime.Now
@@ -297,11 +290,10 @@ Public Class EDCClass
         Loop
     End Sub
     Private Sub ClearOldFiles(ByVal Path As String)
-        Dim aIn As String = "*-da.csv"
         ' Age is judged by file creation time, not by the date in the name, and only files
         ' matching "*-da.csv" are removed.
         Dim cutdte As DateTime = Now.AddDays(-10)
-        For Each fn As String In System.IO.Directory.GetFiles(Path, aIn)
+        For Each fn As String In System.IO.Directory.GetFiles(Path, "*-da.csv")
             If System.IO.File.GetCreationTime(fn) < cutdte Then
                 Try
                     System.IO.File.Delete(fn)
