@@ -130,7 +130,7 @@ Public Class Form1
     End Sub
 
     Private Sub WriteEDCConfig()
-        Dim XmlWr As xmlTextWriter
+        Dim XmlWr As XmlTextWriter
         Try
             XmlWr = New XmlTextWriter(configFName, System.Text.Encoding.UTF8)
             ' True writes standalone="yes" in the XML declaration.

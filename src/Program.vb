@@ -264,10 +264,10 @@ Public Class EDCClass
         Return ans
     End Function
     Private Sub BuildDupInDirs(ByVal Section As String, ByVal Path As String, ByVal FileData As String, ByVal FileName As String)
-        Dim Zl As Integer = 1
-        Do While Zl <= 20    ' A to T
-            ' Chr(Zl + 64) maps 1 to "A" and 20 to "T".
-            Dim DPath As String = Path & "\CYVOVEL_" & Chr(Zl + 64)
+        Dim DirNo As Integer = 1
+        Do While DirNo <= 20    ' A to T
+            ' Chr(DirNo + 64) maps 1 to "A" and 20 to "T".
+            Dim DPath As String = Path & "\CYVOVEL_" & Chr(DirNo + 64)
             ' Each folder is handled on its own, and failures are ignored, so one unwritable
             ' folder does not stop the rest.
             If Not System.IO.Directory.Exists(DPath) Then
@@ -286,7 +286,7 @@ Public Class EDCClass
                 End Try
                 If Section = "DayAhead" Then ClearOldFiles(DPath)
             End If
-            Zl += 1
+            DirNo += 1
         Loop
     End Sub
     Private Sub ClearOldFiles(ByVal Path As String)
